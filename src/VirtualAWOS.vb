@@ -302,7 +302,7 @@ Public Module VirtualAWOS
             frm.Location = New System.Drawing.Point(ini.ReadInteger("Geometry." & frm_name, "Left", frm.RestoreBounds.Left), _
                                                     ini.ReadInteger("Geometry." & frm_name, "Top", frm.RestoreBounds.Top))
         End If
-        frm.WindowState = ini.ReadInteger("Geometry" & frm_name, "WindowState", frm.WindowState)
+        frm.WindowState = ini.ReadInteger("Geometry", "WindowState", frm.WindowState)
 
         ini = Nothing
     End Sub

@@ -373,6 +373,10 @@ Partial Public Class frmAWOS
         NoBorderForm()
     End Sub
 
+    Private Sub LblEti_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        NoBorderForm()
+    End Sub
+
     Private Sub ResizeControls()
         If bStartInProgress Then Exit Sub
         ' The panel is hidden while rows and labels change, so it is not redrawn after each step.
@@ -573,7 +577,7 @@ Partial Public Class frmAWOS
                 nReloadInterval = myIni.ReadInteger("IVAO", "Reload", CInt("120"))
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("IVAO", "Metar", "http://www.ivao.aero/status.txt")
-            Case CInt(MetarDataSource.SourceIVAOLIVE)
+            Case CInt(MetarDataSource.LinkIVAO)
                 nReloadInterval = myIni.ReadInteger("LinkIVAO", "Reload", CInt("120"))
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("LinkIVAO", "Metar", "http://wx.ivao.aero/metar.php?")
@@ -581,11 +585,11 @@ Partial Public Class frmAWOS
                 nReloadInterval = myIni.ReadInteger("VATSIM", "Reload", CInt("120"))
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("VATSIM", "Metar", "http://status.vatsim.net")
-            Case CInt(MetarDataSource.SourceVATSIMLINK)
+            Case CInt(MetarDataSource.LinkVATSIM)
                 nReloadInterval = myIni.ReadInteger("LinkVATSIM", "Reload", CInt("120"))
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("LinkVATSIM", "Metar", "http://metar.vatsim.net/metar.php")
-            Case CInt(MetarDataSource.SourceNOAA)
+            Case CInt(MetarDataSource.LinkNOAA)
                 nReloadInterval = myIni.ReadInteger("NOAA", "Reload", CInt("120"))
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("NOAA", "Metar", "http://aviationweather.gov/adds/metars/?std_trans=standard&chk_metars=on&station_ids=")

@@ -162,7 +162,7 @@ Partial Public Class frmAWOS
                 Case ENG.WMOCodes.Types.Common.eSpeedUnit.Knot
                     sText = sText & ConvertSpeed(Metar.Wind.Speed.Value, "kt")
                     If Metar.Wind.GustSpeed.HasValue Then
-                        sText = sText & vbCrLf & vbCrLf & "Gust: " & vbCrLf & ConvertSpeed(Metar.Wind.GustSpeed, "km") & vbCrLf
+                        sText = sText & vbCrLf & vbCrLf & "Gust: " & vbCrLf & ConvertSpeed(Metar.Wind.GustSpeed, "kt") & vbCrLf
                     End If
                     dd(i).SpeedMeasure = "Kt"
                 Case ENG.WMOCodes.Types.Common.eSpeedUnit.KilometerPerHour
@@ -174,13 +174,13 @@ Partial Public Class frmAWOS
                 Case ENG.WMOCodes.Types.Common.eSpeedUnit.MeterPerSecond
                     sText = sText & ConvertSpeed(Metar.Wind.Speed.Value, "ms")
                     If Metar.Wind.GustSpeed.HasValue Then
-                        sText = sText & vbCrLf & vbCrLf & "Gust: " & vbCrLf & ConvertSpeed(Metar.Wind.GustSpeed, "km") & vbCrLf
+                        sText = sText & vbCrLf & vbCrLf & "Gust: " & vbCrLf & ConvertSpeed(Metar.Wind.GustSpeed, "ms") & vbCrLf
                     End If
                     dd(i).SpeedMeasure = "m/s"
                 Case ENG.WMOCodes.Types.Common.eSpeedUnit.MilesPerHour
                     sText = sText & ConvertSpeed(Metar.Wind.Speed.Value, "mi")
                     If Metar.Wind.GustSpeed.HasValue Then
-                        sText = sText & vbCrLf & vbCrLf & "Gust: " & vbCrLf & ConvertSpeed(Metar.Wind.GustSpeed, "km") & vbCrLf
+                        sText = sText & vbCrLf & vbCrLf & "Gust: " & vbCrLf & ConvertSpeed(Metar.Wind.GustSpeed, "mi") & vbCrLf
                     End If
                     dd(i).SpeedMeasure = "Mph"
             End Select

@@ -498,18 +498,18 @@ Partial Public Class frmAWOS
             Dim sTtpInfo = "Data Downloader Started"
             Select Case nManagerDataSource
 
-                Case MetarDataSource.SourcePath
+                Case MetarDataSource.SourceOTHER
                     sTtpInfo = "Data Path Monitor started"
 
-                Case MetarDataSource.SourceVATSIMFrankfurt, MetarDataSource.SourceIVAOFrankfurt
+                Case MetarDataSource.SourceIVAO, MetarDataSource.LinkIVAO
 
                     sTtpInfo = "IVAO Data Downloader Started"
 
-                Case MetarDataSource.SourceVATSIMSevilla, MetarDataSource.SourceVATSIMHongKong
+                Case MetarDataSource.SourceVATSIM, MetarDataSource.LinkVATSIM
 
                     sTtpInfo = "VATSIM Data Downloader Started"
 
-                Case MetarDataSource.SourceNOAA
+                Case MetarDataSource.LinkNOAA
 
                     sTtpInfo = "NOAA Data Downloader Started"
 
