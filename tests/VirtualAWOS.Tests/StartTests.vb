@@ -127,6 +127,38 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AirportButtonChangesAirportOnlyForKnownCode()
+        NewDataFolder()
+        UseMetarFile("EHAM 011200Z 24012KT 9999 FEW025 14/08 Q1017", "EDDM 011200Z 06006KT 9999 SCT045 15/05 Q1021")
+        Dim frm As frmAWOS = OpenDisplay("EHAM")
+        Dim lblApt As myPlusMinusButton = GetPrivate(frm, "lblApt")
+        Dim btnAirport As Button = lblApt.Controls.OfType(Of Button).Single(Function(b) b.Text = "@")
+
+        For Each sCode As String In {"", "ZZZZ"}
+            WhenDialogShows(Sub(f)
+                                Dim dlg As frmRequestAirport = CType(f, frmRequestAirport)
+                                Assert.False(dlg.opt1.Visible Or dlg.opt2.Visible Or dlg.opt3.Visible Or dlg.lblColumns.Visible)
+                                dlg.txtName.Text = sCode
+                                dlg.btnOK.PerformClick()
+                            End Sub)
+            btnAirport.PerformClick()
+            Assert.Equal("EHAM", frm.SelectedAirport)
+        Next
+
+        WhenDialogShows(Sub(f)
+                            CType(f, frmRequestAirport).txtName.Text = "EDDM"
+                            CType(f, frmRequestAirport).btnOK.PerformClick()
+                        End Sub)
+        btnAirport.PerformClick()
+        Pump(1500)
+        Assert.Equal("EDDM", frm.SelectedAirport)
+        Assert.Equal("RWY 26R", CType(GetPrivate(frm, "lblRwy"), myPlusMinusButton())(1).Text)
+        Assert.StartsWith("EDDM 011200Z", frm.lblMetar.Text)
+        Assert.Equal("EDDM", iniConfig.ReadString("Settings", "LastApt", ""))
+        frm.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub WindowPositionAndStateAreSavedAndRestored()
         NewDataFolder()
         Dim frm As New Form
