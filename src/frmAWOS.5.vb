@@ -258,10 +258,10 @@ nopatmosphere:
 
         If Not bMDIsMissing Then
             lblTempC.Text = Format(Metar.Temperature, "+0;-0;0") & " "
-            lblTempF.Text = Format(CInt(GetFahrenheitForCelsius(Metar.Temperature) + 0.5), "+0;-0;0") & " "
+            lblTempF.Text = Format(CInt(GetFahrenheitForCelsius(Metar.Temperature)), "+0;-0;0") & " "
 
             If Not bIsFictions Then
-                lblDewpointC.Text = Format(Metar.DewPoint, "+0;-0;0") & " " : lblDewPointF.Text = Format(CInt(GetFahrenheitForCelsius(Metar.DewPoint) + 0.5), "+0;-0;0") & " "
+                lblDewpointC.Text = Format(Metar.DewPoint, "+0;-0;0") & " " : lblDewPointF.Text = Format(CInt(GetFahrenheitForCelsius(Metar.DewPoint)), "+0;-0;0") & " "
                 Dim iCloden As Double
                 Try
                     ' Runway 1 elevation is converted from feet to metres. A throw or the -10^32

@@ -38,11 +38,11 @@ Partial Public Class frmAWOS
                 kt = spd * 1.94384449
         End Select
 
-        ' Adding 0.5 before the assignment to Integer rounds to the nearest value. For 10 kt the
-        ' km/h value is 18.52 + 0.5, shown as 19, and mph is 11.51 + 0.5, shown as 12.
-        msph = kt / 0.868976 + 0.5
-        km = kt * 1.852 + 0.5
-        ms = kt * 0.51444444 + 0.5
+        ' The assignment to Integer rounds to the nearest value. For 10 kt the km/h value 18.52 is
+        ' shown as 19, and mph 11.51 as 12.
+        msph = kt / 0.868976
+        km = kt * 1.852
+        ms = kt * 0.51444444
         sR = Format(kt, "0") & vbTab & " Kt" & vbCrLf & Format(km, "0") & vbTab & " Km/h" & vbCrLf & Format(msph, "0") & vbTab & " Mph" & vbCrLf & Format(ms, "0") & vbTab & " m/s"
         ConvertSpeed = sR
         Exit Function
