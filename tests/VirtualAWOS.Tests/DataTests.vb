@@ -63,7 +63,7 @@ Public Class DataTests
             Assert.Contains(sExpected, File.ReadAllLines(sFile))
             Assert.True(PumpUntil(Function() frm.lblMetar.Text = sExpected, 20000), nSource.ToString & " shows " & frm.lblMetar.Text)
         Finally
-            frm.Dispose()
+            CloseDisplay(frm)
         End Try
     End Sub
 
@@ -103,7 +103,7 @@ Public Class DataTests
                 Assert.True(PumpUntil(Function() frm.lblRMK.Text = "METAR not available !", 20000))
                 Assert.Equal("EHAM NIL", frm.lblMetar.Text)
             Finally
-                frm.Dispose()
+                CloseDisplay(frm)
             End Try
         Finally
             StopServer(p)

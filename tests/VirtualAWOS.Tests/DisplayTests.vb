@@ -19,7 +19,7 @@ Public Class DisplayTests
     <Fact>
     Public Sub FullReportFillsEveryLabel()
         Dim frm As frmAWOS = OpenEHAM()
-        ShowMetar(frm, "EHAM 011225Z 24015G30KT 200V280 1200 R18R/1000U R27/0600V1200D -SHRA BR FEW008 SCT015CB BKN030 17/12 Q0998 NOSIG")
+        ShowMetar(frm, "EHAM 011225Z 24015G30KT 200V280 1200 R18R/1000U R27/0600V1200D -SHRA BR FEW008 SCT015CB BKN030 18/14 Q0998 NOSIG")
         Dim dd As DigitalDisplay = Wind(frm)
         Assert.Equal({"240", "15", "30", "200", "280"}, {dd.Direction, dd.Speed, dd.Gust, dd.VRBDirectionFrom, dd.VRBDirectionTo})
         Assert.Equal("1200", frm.lblVIS.Text)
@@ -31,11 +31,11 @@ Public Class DisplayTests
         Assert.Equal("- SH RA BR  => - shower of rain mist", frm.lblPhenoms.Text)
         Assert.Equal({"FEW", "800", "SCT  CB", "1500", "BKN", "3000"},
                      {frm.lblCloudType1.Text, frm.lblCloudFt1.Text, frm.lblCloudType2.Text, frm.lblCloudFt2.Text, frm.lblCloudType3.Text, frm.lblCloudFt3.Text})
-        ' 17 C = 62.6 F, 12 C = 53.6 F (fractions the code's double rounding leaves right); 998 hPa = 29.47 inHg.
-        Assert.Equal({"+17 ", "+63 ", "+12 ", "+54 "}, {frm.lblTempC.Text, frm.lblTempF.Text, frm.lblDewpointC.Text, frm.lblDewPointF.Text})
+        ' 18 C = 64.4 F, 14 C = 57.2 F; 998 hPa = 29.47 inHg.
+        Assert.Equal({"+18 ", "+64 ", "+14 ", "+57 "}, {frm.lblTempC.Text, frm.lblTempF.Text, frm.lblDewpointC.Text, frm.lblDewPointF.Text})
         Assert.Equal("998", frm.lblQNH.Text)
         Assert.Equal("29.47", frm.lblQNHinches.Text)
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>
@@ -50,7 +50,7 @@ Public Class DisplayTests
             Assert.Equal({"000", "00"}, {dd.Direction, dd.Speed})
             Assert.False(dd.DisplayError, sWind)
         Next
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>
@@ -67,7 +67,7 @@ Public Class DisplayTests
         ' Temperature known, dew point not: no dew point and no density altitude.
         ShowMetar(frm, PLAIN.Replace("15/10", "17/XX"))
         Assert.Equal({"+17 ", "+63 ", "....", "....", "...."}, {frm.lblTempC.Text, frm.lblTempF.Text, frm.lblDewpointC.Text, frm.lblDewPointF.Text, frm.lblDensity.Text})
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>
@@ -91,7 +91,7 @@ Public Class DisplayTests
         Assert.False(dd.Active)
         Assert.Equal(Drawing.Color.Red.ToArgb, frm.lblMetar.BackColor.ToArgb)
         Assert.Equal("....", frm.lblQNH.Text)
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>
@@ -103,7 +103,7 @@ Public Class DisplayTests
         ShowMetar(frm, "EHAM 011225Z 24010KT CAVOK 15/10 Q1013")
         Assert.Equal(">10 Km", frm.lblVIS.Text & frm.lblVISum.Text)
         Assert.Contains("CAVOK", frm.lblPhenoms.Text)
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>
@@ -111,11 +111,11 @@ Public Class DisplayTests
         Dim frm As frmAWOS = OpenEHAM()
         Dim dd As DigitalDisplay = Wind(frm)
         ShowMetar(frm, PLAIN.Replace("24010KT", "24015G30KT"))
-        ' 30 kt = 55.6 km/h = 34.5 mph.
+        ' 30 kt = 55.6 km/h = 34.5 mph = 15.4 m/s.
         Dim sTip As String = frm.ToolTip1.GetToolTip(dd)
-        Assert.Contains("Gust: " & vbCrLf & "30" & vbTab & " Kt" & vbCrLf & "56" & vbTab & " Km/h" & vbCrLf & "35" & vbTab & " Mph" & vbCrLf, sTip)
+        Assert.Contains("Gust: " & vbCrLf & "30" & vbTab & " Kt" & vbCrLf & "56" & vbTab & " Km/h" & vbCrLf & "35" & vbTab & " Mph" & vbCrLf & "15" & vbTab & " m/s", sTip)
         Assert.Equal("Kt", dd.SpeedMeasure)
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>
@@ -136,7 +136,7 @@ Public Class DisplayTests
             Dim nWant As Integer = CInt(aWant(i).Substring(0, 2)) * 60 + CInt(aWant(i).Substring(3))
             Assert.InRange(nShown, nWant - 4, nWant + 4)
         Next
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>
@@ -145,6 +145,6 @@ Public Class DisplayTests
         ' 30 C, dew point 20 C, QNH 1013 at -11 ft: density altitude about 2,040 ft.
         ShowMetar(frm, PLAIN.Replace("15/10", "30/20"))
         Assert.Equal("2000", frm.lblDensity.Text)
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 End Class

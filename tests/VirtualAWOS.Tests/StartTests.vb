@@ -54,7 +54,7 @@ Public Class StartTests
         Assert.Equal("Rome Fiumicino", awos.AirportName)
         Assert.Equal(2, awos.ColumnsCount)
         Assert.Equal("LIRF", Apt.ICAO)
-        awos.Dispose()
+        CloseDisplay(awos)
 
         ' An unknown code leaves the start form open.
         frm = New frmStart
@@ -123,7 +123,7 @@ Public Class StartTests
         Assert.Equal("RWY 06", lblRwy(2).Text)
         Assert.Equal(6, dd(2).Runway)
         Assert.Equal("OFF", lblRwy(1).Text)
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>
@@ -155,7 +155,7 @@ Public Class StartTests
         Assert.Equal("RWY 26R", CType(GetPrivate(frm, "lblRwy"), myPlusMinusButton())(1).Text)
         Assert.StartsWith("EDDM 011200Z", frm.lblMetar.Text)
         Assert.Equal("EDDM", iniConfig.ReadString("Settings", "LastApt", ""))
-        frm.Dispose()
+        CloseDisplay(frm)
     End Sub
 
     <Fact>

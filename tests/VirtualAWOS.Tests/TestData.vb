@@ -35,6 +35,21 @@ Public Module TestData
     End Function
 
     ''' <summary>
+    ''' Under the test host, which has arguments, a display ends with Application.Exit on dispose;
+    ''' that leaves a quit message for the next modal loop, which an empty dialog takes here.
+    ''' </summary>
+    Public Sub CloseDisplay(ByVal frm As frmAWOS)
+        frm.Dispose()
+        Using dlg As New Form
+            Dim t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub() dlg.Close()
+            t.Start()
+            dlg.ShowDialog()
+            t.Dispose()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Puts a report on the METAR line and decodes it, as a timer tick does.
     ''' </summary>
     Public Sub ShowMetar(ByVal frm As frmAWOS, ByVal sMetar As String)
