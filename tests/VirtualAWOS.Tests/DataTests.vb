@@ -111,6 +111,30 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub MasterDownloadsItsCountryAndClientReadsIt()
+        NewDataFolder()
+        Dim sEDDF As String = "EDDF 121220Z 27008KT CAVOK 16/06 Q1019"
+        Dim sEDDM As String = "EDDM 121220Z 06006KT 9999 SCT045 15/05 Q1021"
+        Dim p As Diagnostics.Process = StartServer(EHAM, sEDDF, sEDDM)
+        ' The master is a program of its own on the same data folder, as users run it.
+        iniConfig.Write("Settings", "Source", CInt(MetarDataSource.SourceIVAO))
+        Dim master As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", "VirtualAWOS.exe EDDF /master") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory})
+        Try
+            Dim sFile As String = Path.Combine(sRunningDataFolder, "METAR_MASTER.TXT")
+            Assert.True(PumpUntil(Function() File.Exists(sFile) AndAlso File.ReadAllLines(sFile).Length = 2, 20000))
+            Assert.Equal({sEDDF, sEDDM}, File.ReadAllLines(sFile))
+
+            Dim client As frmAWOS = frmStart.CommandLineAWOS({"EDDM", "/client"})
+            client.Show()
+            Assert.True(PumpUntil(Function() client.lblMetar.Text = sEDDM, 5000), client.lblMetar.Text)
+            CloseDisplay(client)
+        Finally
+            StopServer(master)
+            StopServer(p)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FirstRunUnpacksTheShippedDataOnce()
         Dim sFolder As String = NewDataFolder()
         Dim sMarker As String = Path.Combine(sFolder, "1stTime.dat")

@@ -159,20 +159,25 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub WindowPositionAndStateAreSavedAndRestored()
+    Public Sub DisplayBoundsAreKeptPerLayoutAndWindowStateRestored()
         NewDataFolder()
-        Dim frm As New Form
-        frm.StartPosition = FormStartPosition.Manual
-        frm.SetBounds(40, 50, 600, 400)
-        frm.WindowState = FormWindowState.Minimized
-        SavePosition(frm, ApplicationConfigFilename, "AWOS.2")
-        frm.Dispose()
+        UseMetarFile("ELLX 011200Z 26009KT 9999 BKN035 12/05 Q1017")
+        Dim frm As frmAWOS = OpenDisplay("ELLX", 2)
+        frm.SetBounds(40, 50, 700, 500)
+        CloseDisplay(frm)
+        frm = OpenDisplay("ELLX", 1)
+        Assert.NotEqual(New Drawing.Rectangle(40, 50, 700, 500), frm.Bounds)
+        CloseDisplay(frm)
+        frm = OpenDisplay("ELLX", 2)
+        Assert.Equal(New Drawing.Rectangle(40, 50, 700, 500), frm.Bounds)
+        CloseDisplay(frm)
 
-        frm = New Form
-        RestorePosition(frm, ApplicationConfigFilename, "AWOS.2", True)
-        Assert.Equal(New Drawing.Rectangle(40, 50, 600, 400), frm.Bounds)
-        Assert.Equal(FormWindowState.Minimized, frm.WindowState)
-        frm.Dispose()
+        ' The state is kept in the shared Geometry section.
+        Dim f As New Form With {.WindowState = FormWindowState.Minimized}
+        SavePosition(f, ApplicationConfigFilename, "AWOS.2")
+        f = New Form
+        RestorePosition(f, ApplicationConfigFilename, "AWOS.2", True)
+        Assert.Equal(FormWindowState.Minimized, f.WindowState)
     End Sub
 
     <Fact>
