@@ -18,19 +18,23 @@ Partial Public Class frmAWOS
         RemoveBackgroundWorker()
         infoIcon.Visible = False
         infoIcon.Dispose()
-        Dim cmdArgs As String()
-        cmdArgs = System.Environment.GetCommandLineArgs
-        ' The only argument is the executable path, so no arguments were given and control goes
-        ' back to the start form; with arguments the whole application ends.
-        If cmdArgs.Length = 1 Then
+        ' With arguments the whole application ends; without them the start form was already
+        ' shown in FormClosed.
+        If System.Environment.GetCommandLineArgs.Length > 1 Then Application.Exit()
+
+    End Sub
+
+    ''' <summary>
+    ''' The only argument is the executable path, so no arguments were given and control goes back
+    ''' to the start form. It is shown here, while this window is still open, because the
+    ''' application ends once the last window is gone, before Disposed runs.
+    ''' </summary>
+    Private Sub frmAWOS_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If System.Environment.GetCommandLineArgs.Length = 1 Then
             'viene lanciato da start, condizioni normali
             Dim autoForm As New frmStart
             autoForm.Show()
-            Me.Dispose()
-        Else
-            Application.Exit()
         End If
-
     End Sub
 
     Private Sub frmAWOS_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

@@ -59,6 +59,7 @@ Partial Class frmRequestAirport
         Me.opt1.AutoSize = True
         Me.opt1.Location = New System.Drawing.Point(130, 43)
         Me.opt1.Name = "opt1"
+        Me.opt1.Size = New System.Drawing.Size(31, 17)
         Me.opt1.TabIndex = 1
         Me.opt1.Text = "1"
         '
@@ -67,6 +68,7 @@ Partial Class frmRequestAirport
         Me.opt2.AutoSize = True
         Me.opt2.Location = New System.Drawing.Point(170, 43)
         Me.opt2.Name = "opt2"
+        Me.opt2.Size = New System.Drawing.Size(31, 17)
         Me.opt2.TabIndex = 2
         Me.opt2.Text = "2"
         '
@@ -76,6 +78,7 @@ Partial Class frmRequestAirport
         Me.opt3.Checked = True
         Me.opt3.Location = New System.Drawing.Point(210, 43)
         Me.opt3.Name = "opt3"
+        Me.opt3.Size = New System.Drawing.Size(31, 17)
         Me.opt3.TabIndex = 3
         Me.opt3.TabStop = True
         Me.opt3.Text = "3"
