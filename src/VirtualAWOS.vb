@@ -856,7 +856,7 @@ Public Module VirtualAWOS
                                 Case Is >= 1051 : nRet = TA / 100
                                 Case 1014 To 1050 : nRet = TA / 100 + 10
                                 Case 978 To 1013 : nRet = TA / 100 + 20
-                                Case Is < 977 : nRet = TA / 100 + 30
+                                Case Is <= 977 : nRet = TA / 100 + 30
                             End Select
                         Case "DK" ' Brussel, Kopenhagen, Munchen
                             Select Case QNH
@@ -880,11 +880,11 @@ Public Module VirtualAWOS
                                 Case Is >= 1051 : nRet = 40
                                 Case 1014 To 1050 : nRet = 50
                                 Case 978 To 1013 : nRet = 60
-                                Case Is < 977 : nRet = 70
+                                Case Is <= 977 : nRet = 70
                             End Select
                         Case "EL" ' Athen (Helleniko)
                             Select Case QNH
-                                Case Is > 1035 : nRet = 45
+                                Case Is >= 1035 : nRet = 45
                                 Case 1015 To 1034 : nRet = 50
                                 Case 1000 To 1014 : nRet = 55
                                 Case 980 To 999 : nRet = 60
@@ -896,14 +896,14 @@ Public Module VirtualAWOS
                                 Case Is > 1030 : nRet = 45
                                 Case 1013 To 1030 : nRet = 50
                                 Case 995 To 1012 : nRet = 55
-                                Case Is < 994 : nRet = 60
+                                Case Is <= 994 : nRet = 60
                             End Select
                         Case "BE" ' Berlin
                             Select Case QNH
                                 Case Is > 1030 : nRet = 40
                                 Case 1013 To 1030 : nRet = 45
                                 Case 995 To 1012 : nRet = 50
-                                Case Is < 994 : nRet = 55
+                                Case Is <= 994 : nRet = 55
                             End Select
                         Case "BY" ' London
                             If QNH > 977 Then
@@ -996,7 +996,7 @@ Public Module VirtualAWOS
                             End Select
                         Case "RO" ' Bucharest
                             Select Case QNH
-                                Case Is > 1032 : nRet = TA / 100 + 5
+                                Case Is >= 1032 : nRet = TA / 100 + 5
                                 Case 1013 To 1031 : nRet = TA / 100 + 10
                                 Case 995 To 1012 : nRet = TA / 100 + 15
                                 Case Is <= 994 : nRet = TA / 100 + 20

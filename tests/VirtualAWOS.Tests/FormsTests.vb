@@ -309,7 +309,8 @@ Public Class FormsTests
         ' NL: TA + 1000 ft + 26.4 ft a hPa below 1013, rounded up to 500 ft.
         Assert.Equal(45, GetTL("EHGG", 3000, 1003))
         Assert.Equal(40, GetTL("EHGG", 3000, 1013))
-        ' AT: 20 above TA from 978 to 1013 hPa, 10 above from 1014.
+        ' AT: 30 above TA up to 977 hPa, 20 above from 978 to 1013, 10 above from 1014.
+        Assert.Equal(80, GetTL("LOWW", GetTA("LOWW", 977), 977))
         Assert.Equal(70, GetTL("LOWW", GetTA("LOWW", 1013), 1013))
         Assert.Equal(60, GetTL("LOWW", GetTA("LOWW", 1020), 1020))
     End Sub
