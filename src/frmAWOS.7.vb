@@ -33,8 +33,10 @@ Partial Public Class frmAWOS
                     sDownloadedContent = Nothing
                     WC.DownloadStringAsync(New Uri(OnlineStatusURL))
 
-                    ' Only a successful string download sets sDownloadedContent, so the poll ends
-                    ' on success or on cancellation. Cancellation is checked every 500 ms.
+                    ' The completion handler sets sDownloadedContent, to "" when the download
+                    ' failed, so the poll ends when the download ends or on cancellation.
+                    ' Cancellation is checked every 500 ms. A failed download lists no server and
+                    ' is asked again after the pause below.
                     Do While sDownloadedContent Is Nothing
                         System.Threading.Thread.Sleep(500)
                         If worker.CancellationPending Then
@@ -381,9 +383,9 @@ Partial Public Class frmAWOS
         Else
             iStatus = 1
         End If
-        ' On error or cancellation sDownloadedContent is left unchanged, so the waiting loop keeps
-        ' polling.
-        If iStatus Then sDownloadedContent = e.Result
+        ' On error or cancellation sDownloadedContent is empty, so the waiting loop ends and finds
+        ' no server.
+        If iStatus Then sDownloadedContent = e.Result Else sDownloadedContent = ""
 
     End Sub
 

@@ -111,6 +111,24 @@ Public Class DataTests
     End Sub
 
     <Fact>
+    Public Sub FailedStatusDownloadIsReported()
+        NewDataFolder()
+        Dim p As Diagnostics.Process = StartServer(EHAM)
+        Try
+            iniConfig.Write("IVAO", "Metar", iniConfig.ReadString("IVAO", "Metar", "").Replace("status.txt", "statu.txt"))
+            iniConfig.Write("Settings", "Source", CInt(MetarDataSource.SourceIVAO))
+            Dim frm As frmAWOS = OpenDisplay("EHAM")
+            Try
+                Assert.True(PumpUntil(Function() frm.lvwLines.Items.Cast(Of ListViewItem).Any(Function(i) i.Text.Contains("Unable to download STATUS.TXT")), 20000))
+            Finally
+                CloseDisplay(frm)
+            End Try
+        Finally
+            StopServer(p)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub MasterDownloadsItsCountryAndClientReadsIt()
         NewDataFolder()
         Dim sEDDF As String = "EDDF 121220Z 27008KT CAVOK 16/06 Q1019"
