@@ -187,7 +187,7 @@ Public Class DigitalDisplay
     Public Property Runway As Integer
         Set(ByVal value As Integer)
             m_Rwy = value
-            If m_Rwy = 0 Then m_Rwy = 360
+            If m_Rwy = 0 Then m_Rwy = 36
             Refresh()
         End Set
         Get
@@ -303,9 +303,11 @@ Public Class DigitalDisplay
             If VRBDirectionFrom <> "" And VRBDirectionTo <> "" Then
                 ' Walks clockwise from the From segment to the To segment, wrapping 36 to 1. For
                 ' example, 340 to 020 lights 34, 35, 36, 1, 2. The loop ends only on reaching the
-                ' To segment, so both ends have to map to 1..36.
+                ' To segment, so both ends map to 1..36: 000-009 give 0, which becomes 36.
                 vrbfrTo_X1 = CInt(Val(VRBDirectionFrom) \ 10)
                 vrbfrTo_X2 = CInt(Val(VRBDirectionTo) \ 10)
+                If vrbfrTo_X1 = 0 Then vrbfrTo_X1 = 36
+                If vrbfrTo_X2 = 0 Then vrbfrTo_X2 = 36
                 did = vrbfrTo_X1
                 Do While True
                     g.FillPath(New SolidBrush(m_ActiveColor), segmentPaths(did))
@@ -480,8 +482,11 @@ Public Class DigitalDisplay
             ' The arrow uses the exact direction, not the segment it was rounded into.
             angle = CSng(DegreeToRadians(Val(Direction) - 90))
             'show arrow
-            sHeadTailWind = GetHeadTailWind(Speed, Direction, CInt(Val(Runway) * 10))
-            sCrossWing = GetCrossWind(Speed, Direction, CInt(Val(Runway) * 10))
+            ' Head and cross wind need a runway; without one both stay 0 and their boxes hidden.
+            If Runway >= 0 And Runway <= 36 Then
+                sHeadTailWind = GetHeadTailWind(Speed, Direction, CInt(Val(Runway) * 10))
+                sCrossWing = GetCrossWind(Speed, Direction, CInt(Val(Runway) * 10))
+            End If
             lmt = pos_x
             ' The arrowhead grows by 4% of the radius per 10 units of speed, clamped to 4%..8%.
             ' With pos_x = 108 and speed 15: CInt(6.48) = 6, which lies within 4.32..8.64.

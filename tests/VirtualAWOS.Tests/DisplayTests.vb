@@ -118,6 +118,35 @@ Public Class DisplayTests
         CloseDisplay(frm)
     End Sub
 
+    ' Paints the dial into a bitmap on another thread, so that a paint that never ends fails.
+    Private Function PaintDial(ByVal dd As DigitalDisplay) As Drawing.Bitmap
+        Dim bmp As New Drawing.Bitmap(dd.Width, dd.Height)
+        Dim t As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
+                                                                     Using g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
+                                                                         dd.DrawDisplay(g)
+                                                                     End Using
+                                                                 End Sub)
+        Assert.True(t.Wait(5000), "the paint does not end")
+        Return bmp
+    End Function
+
+    <Fact>
+    Public Sub DialPaintsSectorsAtNorthAndNoRunwayWinds()
+        Dim dd As New DigitalDisplay(200, 200) With {.Active = True, .Direction = "020", .Speed = "10"}
+        ' A sector bound from 000 to 009 lies in segment 36, as a direction does.
+        For Each aSector() As String In {({"000", "040"}), ({"350", "005"})}
+            dd.VRBDirectionFrom = aSector(0) : dd.VRBDirectionTo = aSector(1)
+            PaintDial(dd).Dispose()
+        Next
+        ' With no runway (-1) the bottom corners, where head and cross wind show, stay empty.
+        dd.VRBDirectionFrom = "" : dd.VRBDirectionTo = ""
+        Using bmp As Drawing.Bitmap = PaintDial(dd)
+            For Each x As Integer In {5, 15, 185, 195}
+                Assert.Equal(0, CInt(bmp.GetPixel(x, 190).A))
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SunriseAndSunsetAtSchiphol()
         ' Sunrise and sunset in UTC at EHAM on the 1st of each month.
