@@ -97,11 +97,11 @@ Partial Public Class frmAWOS
         Dim dObservation As Date
         Try
             ' A METAR carries only day, hour and minute, so year and month come from the clock. A
-            ' result later than UTC now is taken as the previous month's report.
+            ' result later than UTC now is taken as that day of the previous month.
             dObservation = DateSerial(Now.Year, Now.Month, Metar.Date.Day)
             dObservation = DateAdd(DateInterval.Hour, Metar.Date.Hour, dObservation)
             dObservation = DateAdd(DateInterval.Minute, Metar.Date.Minute, dObservation)
-            If dObservation > Now.ToUniversalTime Then dObservation = DateAdd(DateInterval.Month, -1, dObservation)
+            If dObservation > Now.ToUniversalTime Then dObservation = DateSerial(Now.Year, Now.Month - 1, Metar.Date.Day).Add(dObservation.TimeOfDay)
             ' The decoded time is treated as UTC when converted to local time.
             lblApt.Text = Metar.ICAO.ToString & "  " & Format(dObservation, "ddd dd/MM/yy HH:mm") & Environment.NewLine & " (" & Format(dObservation.ToLocalTime, "HH:mm") & ") " & GetFormatedTime(DateDiff(DateInterval.Second, dObservation.ToLocalTime, Now))
         Catch ex As Exception
@@ -219,7 +219,7 @@ Partial Public Class frmAWOS
         lblQNH.Text = Metar.Pressure.QNH
         ' Factors: 1 hPa = 0.0295301 inHg = 0.7500617 mmHg. Example: 1013 hPa is 29.91 inHg and
         ' 760 mm/Hg.
-        lblQNHinches.Text = Format(Metar.Pressure.mmHq, "00.00")
+        lblQNHinches.Text = Format(Metar.Pressure.QNH * 0.0295301, "00.00")
         ToolTip1.SetToolTip(lblQNH, Format(Metar.Pressure.QNH * 0.7500616827042, "00 mm/Hg"))
         ToolTip1.SetToolTip(lblQNHinches, Format(Metar.Pressure.QNH * 0.7500616827042, "00") & " mm/Hg")
 

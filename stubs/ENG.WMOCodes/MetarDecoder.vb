@@ -91,9 +91,8 @@ Namespace ENG.WMOCodes.Types
     End Class
 
     Public Class Pressure
-        ' QNH in whole hPa; mmHq is the same pressure in inches of mercury.
+        ' QNH in whole hPa.
         Public Property QNH As Integer
-        Public Property mmHq As Double
     End Class
 
     Public Class Cloud
@@ -233,10 +232,9 @@ Namespace ENG.WMOCodes.Decoders
                     m.Temperature = CInt(r.Groups(1).Value.Replace("M", "-"))
                     If r.Groups(2).Success Then m.DewPoint = CInt(r.Groups(2).Value.Replace("M", "-"))
                 ElseIf Fits(s, "^Q(\d{4})$", r) Then
-                    If m.Pressure Is Nothing Then m.Pressure = New Types.Pressure With {.QNH = CInt(r.Groups(1).Value), .mmHq = CInt(r.Groups(1).Value) * 0.0295301}
+                    If m.Pressure Is Nothing Then m.Pressure = New Types.Pressure With {.QNH = CInt(r.Groups(1).Value)}
                 ElseIf Fits(s, "^A(\d{4})$", r) Then
-                    Dim inHg As Double = CInt(r.Groups(1).Value) / 100
-                    If m.Pressure Is Nothing Then m.Pressure = New Types.Pressure With {.QNH = CInt(Math.Round(inHg / 0.0295301)), .mmHq = inHg}
+                    If m.Pressure Is Nothing Then m.Pressure = New Types.Pressure With {.QNH = CInt(Math.Round(CInt(r.Groups(1).Value) / 100 / 0.0295301))}
                 Else
                     Throw New FormatException("METAR " & m.ICAO & ": group " & s & " not recognised.")
                 End If
