@@ -54,6 +54,7 @@ Partial Public Class frmAWOS
         '.....change the airport
         Dim S As String = LeftS(lblMetar.Text.Trim, 4)
         If S = "" Then
+            myTimer.Start()
             Exit Sub
         End If
 
@@ -292,6 +293,7 @@ Partial Public Class frmAWOS
     Private Sub ChgTATL(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim frmTATL As New frmChgTATL
         Dim S As DialogResult = frmTATL.ShowDialog()
+        frmTATL.Dispose()
         frmTATL = Nothing
         Me.Refresh()
 
@@ -321,6 +323,7 @@ Partial Public Class frmAWOS
         Dim S As DialogResult = frm.ShowDialog
         ' The entered code is read before the dialog reference is dropped.
         Dim cAirport As String = frm.txtName.Text
+        frm.Dispose()
         frm = Nothing
         Me.Refresh()
 

@@ -61,8 +61,14 @@ Public Class frmChgTATL
         objPath.AddArc(New Rectangle(0, Me.Height - curveSize, curveSize, curveSize), 90, 90)
         objPath.CloseFigure()
 
-        e.Graphics.DrawPath(New Pen(Color.Black, 2), objPath)
+        Dim edgePen As New Pen(Color.Black, 2)
+        e.Graphics.DrawPath(edgePen, objPath)
+        edgePen.Dispose()
+        ' The region it replaces is released.
+        Dim oldRegion As Region = Me.Region
         Me.Region = New Region(objPath)
+        If oldRegion IsNot Nothing Then oldRegion.Dispose()
+        objPath.Dispose()
 
     End Sub
 
@@ -211,10 +217,10 @@ Public Class frmChgTATL
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        ' Only the rule keyed by the current airport's code is deleted.
-        Dim _Filter As String = Apt.ICAO
+        ' The rule shown, keyed by the filter in the code box, is deleted.
+        Dim _Filter As String = txtICAO.Text.ToUpper.Trim
         If aryTATL.ContainsKey(_Filter) Then
-            If MsgBox("Delete existing rule for " & Apt.ICAO & " - " & Apt.Name, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then
+            If MsgBox("Delete existing rule for " & _Filter & " - " & Apt.Name, MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then
                 DialogResult = Windows.Forms.DialogResult.None
                 Exit Sub
             End If
@@ -232,7 +238,7 @@ Public Class frmChgTATL
             Dim _y As New AirportTATL
             _y = x.value
             ' The "~" sorts after letters and digits under the ordinal sort below, and is stripped
-            ' from the whole text before writing, so it only changes the order of the lines.
+            ' from the code field before writing, so it only changes the order of the lines.
             _TextLine(_RowCount) = LeftS(_y.ICAOFilter & "~", 4) & "|" & _
                                     _y.FixedTA.ToString & "|" & _
                                     _y.FixedTL.ToString & "|" & _
@@ -243,7 +249,7 @@ Public Class frmChgTATL
         Array.Sort(_TextLine, StringComparer.Ordinal)
         Dim _Display As String = String.Join(Environment.NewLine, _TextLine)
         Dim _fn As String = sAppDataFolder & Path.DirectorySeparatorChar & "TAB_TATL.TXT"
-        System.IO.File.WriteAllText(_fn, _Display.Replace("~", ""))
+        System.IO.File.WriteAllText(_fn, System.Text.RegularExpressions.Regex.Replace(_Display, "^([^|~]*)~", "$1", System.Text.RegularExpressions.RegexOptions.Multiline))
         Erase _TextLine
         ' The dictionary is cleared here, so every caller must call LoadTATL straight after this
         ' to rebuild it.

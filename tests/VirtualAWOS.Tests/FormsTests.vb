@@ -46,6 +46,10 @@ Public Class FormsTests
             Assert.Equal("RWY 25L", lblRwy(2).Text)
             Assert.Equal("1020", frm.lblQNH.Text)
             Assert.Equal("4500", frm.lblTA.Text) ' the EB rule, not EH's 3000
+            ' A blank clipboard changes nothing, and the updates go on.
+            Clipboard.SetText("   ")
+            frm.lblMetar.ContextMenu.MenuItems(0).PerformClick()
+            Assert.True(frm.myTimer.Enabled)
         Finally
             CloseDisplay(frm)
         End Try
@@ -86,13 +90,16 @@ Public Class FormsTests
             Assert.Equal("4000", frm.lblTA.Text)
             Assert.Equal("FL 60", frm.lblTL.Text)
 
-            WhenDialogShows(Sub(f)
-                                WhenDialogShows(Sub(m) ClickYes())
-                                CType(f, frmChgTATL).btnDelete.PerformClick()
-                            End Sub)
-            CallPrivate(frm.lblTL, "OnDoubleClick", EventArgs.Empty)
-            Assert.DoesNotContain("EHAM", File.ReadAllText(sFile))
-            Assert.Equal("FL 45", frm.lblTL.Text)
+            ' The EHAM rule goes, then the EH rule that the editor shows in its place.
+            For Each aDelete() As String In {({"EHAM", "FL 45"}), ({"EH|", "...."})}
+                WhenDialogShows(Sub(f)
+                                    WhenDialogShows(Sub(m) ClickYes())
+                                    CType(f, frmChgTATL).btnDelete.PerformClick()
+                                End Sub)
+                CallPrivate(frm.lblTL, "OnDoubleClick", EventArgs.Empty)
+                Assert.DoesNotContain(aDelete(0), File.ReadAllText(sFile))
+                Assert.Equal(aDelete(1), frm.lblTL.Text)
+            Next
         Finally
             CloseDisplay(frm)
         End Try
@@ -298,7 +305,7 @@ Public Class FormsTests
     Public Sub TaTlLookupTakesLongestPrefixAndCalculates()
         NewDataFolder()
         Dim sFile As String = Path.Combine(sAppDataFolder, "TAB_TATL.TXT")
-        File.WriteAllLines(sFile, File.ReadAllLines(sFile).Concat({"EHAM|4000|70|-1|Schiphol|", "EHR|-1|-1|||"}))
+        File.WriteAllLines(sFile, File.ReadAllLines(sFile).Concat({"EHAM|4000|70|-1|Schiphol|", "EHR|-1|-1|||", "LR|5000|-1|RO||"}))
         LoadTATL()
         Assert.Equal(4000L, GetTA("EHAM", 1013))
         Assert.Equal(70, GetTL("EHAM", 4000, 1013))
@@ -313,5 +320,7 @@ Public Class FormsTests
         Assert.Equal(80, GetTL("LOWW", GetTA("LOWW", 977), 977))
         Assert.Equal(70, GetTL("LOWW", GetTA("LOWW", 1013), 1013))
         Assert.Equal(60, GetTL("LOWW", GetTA("LOWW", 1020), 1020))
+        ' RO: 5 above TA from 1032 hPa.
+        Assert.Equal(55, GetTL("LROP", 5000, 1032))
     End Sub
 End Class
