@@ -127,10 +127,10 @@ Partial Public Class frmAWOS
                     Logfile("Downloading: " & sRequest)
                     sDownloadedContent = Nothing
                     WC.DownloadFileAsync(New Uri(sRequest), DefaultMetarSaved)
-                    ' The wait ends when the completion handler writes "COMPLETED" or the progress
-                    ' handler writes "100". Both handlers share sDownloadedContent with this loop,
-                    ' so it must be reset to Nothing before each request.
-                    Do While (sDownloadedContent <> "COMPLETED") And (sDownloadedContent <> "100")
+                    ' The wait ends when the completion handler writes "COMPLETED", once the file is
+                    ' closed; until then the progress handler writes the percentage. Both handlers
+                    ' share sDownloadedContent with this loop, so it is reset before each request.
+                    Do While (sDownloadedContent <> "COMPLETED")
                         System.Threading.Thread.Sleep(500)
                         If worker.CancellationPending Then
                             e.Cancel = True
@@ -286,7 +286,7 @@ Partial Public Class frmAWOS
             result = result.Replace("</FONT><BR>", Environment.NewLine)
             FindStart = result.IndexOf("</TD>")
             If FindStart >= 0 Then
-                result = LeftS(result, FindStart - 1)
+                result = LeftS(result, FindStart)
             End If
             System.IO.File.WriteAllText(filename, result.Trim())
         End If
@@ -334,11 +334,11 @@ Partial Public Class frmAWOS
                 infoIcon.Text = sApplicationName & " - Download Error"
 
 
-            ' This catches every code below 1000 that no case above matches: countdown values and
-            ' download percentages 0 to 100. The text shows value \ 1000. With nReloadInterval =
-            ' 60, -59500 shows " -59" with a bar of 100 - 99 = 1, and -500 shows " 0" with a full
-            ' bar of 100.
-            Case Is < 1000
+            ' This catches the countdown values, 0 and below, that no case above matches; a
+            ' download at 0 percent shows here too. The text shows value \ 1000. With
+            ' nReloadInterval = 60, -59500 shows " -59" with a bar of 100 - 99 = 1, and -500 shows
+            ' " 0" with a full bar of 100. Download percentages 1 to 100 go to Case Else.
+            Case Is <= 0
                 TextIcon(" " & (e.ProgressPercentage \ 1000).ToString(), (100 - Math.Abs(e.ProgressPercentage \ (nReloadInterval * 10))))
                 infoIcon.Text = Apt.ICAO & " " & sApplicationName & " Waiting ..."
 
@@ -372,7 +372,10 @@ Partial Public Class frmAWOS
         ' A zero total would divide by zero. For example, 512 of 2048 bytes gives "25".
         If totalBytes = 0 Then totalBytes = 1
         Dim Perc As Double = (receivedBytes / totalBytes) * 100
-        sDownloadedContent = Math.Truncate(Perc).ToString
+        ' Progress and completion events run on pool threads in any order, so a late progress
+        ' event leaves "COMPLETED" in place.
+        Dim sNow As String = sDownloadedContent
+        If sNow <> "COMPLETED" Then Threading.Interlocked.CompareExchange(sDownloadedContent, Math.Truncate(Perc).ToString, sNow)
     End Sub
 
     Public Sub WhazzupStringDownloaded(ByVal sender As Object, ByVal e As System.Net.DownloadStringCompletedEventArgs)
@@ -401,6 +404,7 @@ Partial Public Class frmAWOS
 
     Private Sub TextIcon(sMsg As String, nPerc As Integer)
 
+        Static hLastIcon As IntPtr
         Dim iconFont As New Font("Arial", 6.0F, FontStyle.Regular, GraphicsUnit.Pixel)
         Dim icon1 As Bitmap = New Bitmap(16, 16)
         Dim g1 As Graphics = Graphics.FromImage(icon1)
@@ -432,15 +436,18 @@ Partial Public Class frmAWOS
             hIcon = icon1.GetHicon
             Dim myIcon As Icon = System.Drawing.Icon.FromHandle(hIcon)
             infoIcon.Icon = myIcon
-            ' Icon.FromHandle does not take ownership of the handle from GetHicon, so the handle
-            ' is released here to avoid leaking one GDI icon per update.
-            DestroyIcon(myIcon.Handle)
-            icon1.Dispose()
-
-            g1.Dispose()
+            ' Icon.FromHandle does not take ownership of the handle from GetHicon. The tray keeps
+            ' using the icon it shows, so the handle of the icon it replaced is released here.
+            If hLastIcon <> IntPtr.Zero Then DestroyIcon(hLastIcon)
+            hLastIcon = hIcon
 
         Catch ex As Exception
 
+        Finally
+            ' Released also when drawing failed.
+            iconFont.Dispose()
+            icon1.Dispose()
+            g1.Dispose()
         End Try
 
     End Sub

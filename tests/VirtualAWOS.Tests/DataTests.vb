@@ -115,10 +115,11 @@ Public Class DataTests
         NewDataFolder()
         Dim p As Diagnostics.Process = StartServer(EHAM)
         Try
-            iniConfig.Write("IVAO", "Metar", iniConfig.ReadString("IVAO", "Metar", "").Replace("status.txt", "statu.txt"))
-            iniConfig.Write("Settings", "Source", CInt(MetarDataSource.SourceIVAO))
+            iniConfig.Write("VATSIM", "Metar", iniConfig.ReadString("IVAO", "Metar", "").Replace("status.txt", "statu.txt"))
+            iniConfig.Write("Settings", "Source", CInt(MetarDataSource.SourceVATSIM))
             Dim frm As frmAWOS = OpenDisplay("EHAM")
             Try
+                Assert.Contains(frm.lvwLines.Items.Cast(Of ListViewItem), Function(i) i.Text.EndsWith("VATSIM Data Downloader Started"))
                 Assert.True(PumpUntil(Function() frm.lvwLines.Items.Cast(Of ListViewItem).Any(Function(i) i.Text.Contains("Unable to download STATUS.TXT")), 20000))
             Finally
                 CloseDisplay(frm)
