@@ -475,10 +475,15 @@ Public Module VirtualAWOS
         objPath.AddArc(New Rectangle(vObject.Width - radius, vObject.Height - radius, radius, radius), 0, 90) ' radius is the width of the arc
         objPath.AddArc(New Rectangle(0, vObject.Height - radius, radius, radius), 90, 90) ' radius is the width of the arc
         objPath.CloseFigure()
-        e.Graphics.DrawPath(New Pen(Color.Black, 2), objPath)
+        Dim edgePen As New Pen(Color.Black, 2)
+        e.Graphics.DrawPath(edgePen, objPath)
+        edgePen.Dispose()
         ' The control is clipped to the path. Because this runs on each paint, the clip follows
-        ' size changes.
+        ' size changes; the region it replaces is released.
+        Dim oldRegion As Region = vObject.Region
         vObject.Region = New Region(objPath)
+        If oldRegion IsNot Nothing Then oldRegion.Dispose()
+        objPath.Dispose()
     End Sub
 
 

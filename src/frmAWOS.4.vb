@@ -20,9 +20,8 @@ Partial Public Class frmAWOS
         Dim thisNum As Integer
 
         If IsNothing(rndNum) Then
-            ' Seeded only on the first call, from that call's MaxNumber; a first MaxNumber of 0
-            ' throws DivideByZeroException.
-            rndNum = New System.Random(CInt(Now.Ticks Mod MaxNumber))
+            ' Created only on the first call, seeded from the clock.
+            rndNum = New System.Random()
         End If
 
         If MinNumber > MaxNumber Then

@@ -374,10 +374,15 @@ Public Class frmGeneralSettings
         myPath.CloseFigure()
 
         ' Draw the edge of the figure
-        e.Graphics.DrawPath(New Pen(System.Drawing.Color.Black, 2), myPath)
+        Dim edgePen As New Pen(System.Drawing.Color.Black, 2)
+        e.Graphics.DrawPath(edgePen, myPath)
+        edgePen.Dispose()
 
-        ' Set region
+        ' Set region, and release the one it replaces
+        Dim oldRegion As Region = Me.Region
         Me.Region = New Region(myPath)
+        If oldRegion IsNot Nothing Then oldRegion.Dispose()
+        myPath.Dispose()
     End Sub
 
     Private Sub frmLayoutTemplate_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -387,6 +392,7 @@ Public Class frmGeneralSettings
             G = Me.CreateGraphics
 
             G.DrawRectangle(Pens.DarkBlue, border)
+            G.Dispose()
         End If
     End Sub
 
@@ -500,6 +506,7 @@ Public Class frmGeneralSettings
         pnlCustom.Size = Me.Size
         pnlCustom.ShowInTaskbar = False
         Dim result As DialogResult = pnlCustom.ShowDialog()
+        pnlCustom.Dispose()
         pnlCustom = Nothing
     End Sub
 
