@@ -1,6 +1,5 @@
 Imports ENG.WMOCodes
-Imports ENG.METAR
-Imports ENG.METAR.Decoder
+Imports ENG.WMOCodes.Decoders
 Imports System.Threading
 Imports System.Net.Mail
 Imports System.Net.Mime

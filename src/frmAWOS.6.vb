@@ -102,7 +102,7 @@ Partial Public Class frmAWOS
 
         lblC.Text = Trim(sT + IIf(thisClouds.IsCB, "  CB", "") + IIf(thisClouds.IsTCU, "  TCU", ""))
         ' The cloud base is always shown in feet, whatever unit the report used.
-        lblft.Text = thisClouds.GetAltitudeIn(Common.eDistanceUnit.d_ft)
+        lblft.Text = thisClouds.GetAltitudeIn(Common.eDistanceUnit.Feet)
 
     End Sub
 

@@ -9,13 +9,11 @@ Namespace ENG.WMOCodes.Types.Common
         MilesPerHour
     End Enum
 
-    ' d_ft is the name DecodeClouds uses for feet; it gives the same altitudes as Feet.
     Public Enum eDistanceUnit
         Meter
         Kilometer
         StatuteMile
         Feet
-        d_ft
     End Enum
 End Namespace
 
