@@ -561,7 +561,7 @@ Partial Public Class frmAWOS
 
         chkBallon = CBool(IIf(myIni.ReadInteger("Settings", "Ballon", 0) = 1, True, False))
 
-        nDataSource = CType(Val(myIni.ReadInteger("Settings", "Source", 4)), MetarDataSource)
+        nDataSource = CType(myIni.ReadInteger("Settings", "Source", MetarDataSource.LinkNOAA), MetarDataSource)
 
         Dim suffix As String = ""
         ' Client and Master use the same "_MASTER" suffix. StandAlone uses the ICAO code, for
@@ -576,29 +576,29 @@ Partial Public Class frmAWOS
         End If
 
         '' legge le opzioni relative alla sorgente dei dati
-        Select Case CInt(nDataSource)
-            Case CInt(MetarDataSource.SourceIVAO)
-                nReloadInterval = myIni.ReadInteger("IVAO", "Reload", CInt("120"))
+        Select Case nDataSource
+            Case MetarDataSource.SourceIVAO
+                nReloadInterval = myIni.ReadInteger("IVAO", "Reload", 120)
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("IVAO", "Metar", "http://www.ivao.aero/status.txt")
-            Case CInt(MetarDataSource.LinkIVAO)
-                nReloadInterval = myIni.ReadInteger("LinkIVAO", "Reload", CInt("120"))
+            Case MetarDataSource.LinkIVAO
+                nReloadInterval = myIni.ReadInteger("LinkIVAO", "Reload", 120)
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("LinkIVAO", "Metar", "http://wx.ivao.aero/metar.php?")
-            Case CInt(MetarDataSource.SourceVATSIM)
-                nReloadInterval = myIni.ReadInteger("VATSIM", "Reload", CInt("120"))
+            Case MetarDataSource.SourceVATSIM
+                nReloadInterval = myIni.ReadInteger("VATSIM", "Reload", 120)
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("VATSIM", "Metar", "http://status.vatsim.net")
-            Case CInt(MetarDataSource.LinkVATSIM)
-                nReloadInterval = myIni.ReadInteger("LinkVATSIM", "Reload", CInt("120"))
+            Case MetarDataSource.LinkVATSIM
+                nReloadInterval = myIni.ReadInteger("LinkVATSIM", "Reload", 120)
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("LinkVATSIM", "Metar", "http://metar.vatsim.net/metar.php")
-            Case CInt(MetarDataSource.LinkNOAA)
-                nReloadInterval = myIni.ReadInteger("NOAA", "Reload", CInt("120"))
+            Case MetarDataSource.LinkNOAA
+                nReloadInterval = myIni.ReadInteger("NOAA", "Reload", 120)
                 NetworkWhazzupfile = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "METAR" & suffix & ".TXT"
                 OnlineStatusURL = myIni.ReadString("NOAA", "Metar", "http://aviationweather.gov/adds/metars/?std_trans=standard&chk_metars=on&station_ids=")
-            Case CInt(MetarDataSource.SourceOTHER)
-                nReloadInterval = myIni.ReadInteger("OTHER", "Reload", CInt("20"))
+            Case MetarDataSource.SourceOTHER
+                nReloadInterval = myIni.ReadInteger("OTHER", "Reload", 20)
                 ' For SourceOTHER, the file and the URL come from the same key.
                 NetworkWhazzupfile = myIni.ReadString("OTHER", "Metar", "")
                 OnlineStatusURL = myIni.ReadString("OTHER", "Metar", "")

@@ -3,21 +3,22 @@ Partial Public Class frmAWOS
 
 
     ''' <summary>
-    ''' Sources 0 and 2 read their server list from a status file under the key "metar0". Sources 1,
-    ''' 3 and 4 use OnlineStatusURL as the only server. Any other value only runs the countdown.
+    ''' SourceIVAO and SourceVATSIM read their server list from a status file under the key
+    ''' "metar0". LinkIVAO, LinkVATSIM and LinkNOAA use OnlineStatusURL as the only server. Any
+    ''' other value only runs the countdown.
     ''' Negative codes and codes 101 to 110 reported from here are status codes, not percentages.
     ''' </summary>
     Private Sub bgwDownloader_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
         Dim worker As System.ComponentModel.BackgroundWorker = DirectCast(sender, System.ComponentModel.BackgroundWorker)
-        Dim source As Integer = e.Argument
+        Dim source As MetarDataSource = e.Argument
 
         Dim WC As New System.Net.WebClient()
         Dim runFileDownloaderLoop As Boolean = True
         Dim bUptodate As Boolean = True
         Dim myArray As New ArrayList
 
-        If (source = 0) Or (source = 2) Then
-            Dim BaseFileName As String = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "Status" & IIf(source = 0, "IVAO", "VATSIM") & ".dat"
+        If (source = MetarDataSource.SourceIVAO) Or (source = MetarDataSource.SourceVATSIM) Then
+            Dim BaseFileName As String = sRunningDataFolder & System.IO.Path.DirectorySeparatorChar & "Status" & IIf(source = MetarDataSource.SourceIVAO, "IVAO", "VATSIM") & ".dat"
             If System.IO.File.Exists(BaseFileName) Then
                 ' A cached status file is reused only if it is over 100 bytes, under 12 hours old,
                 ' and lists at least one "metar0" server. Otherwise it is downloaded again.
@@ -72,24 +73,23 @@ Partial Public Class frmAWOS
                 worker.ReportProgress(-2)
 
             End If
-        ElseIf (source = 1) Or (source = 3) Or (source = 4) Then
-            Dim simpleStatus As String = OnlineStatusURL
-            myArray.Add(simpleStatus)
+        ElseIf (source = MetarDataSource.LinkIVAO) Or (source = MetarDataSource.LinkVATSIM) Or (source = MetarDataSource.LinkNOAA) Then
+            myArray.Add(OnlineStatusURL)
 
         End If
         Dim RequestIndex As Integer
 
-        ' Sources outside 0 to 4 skip downloading and fall through to the countdown loop.
-        If (source = 0) Or (source = 2) Or (source = 1) Or (source = 3) Or (source = 4) Then
+        ' SourceOTHER skips downloading and falls through to the countdown loop.
+        If (source = MetarDataSource.SourceIVAO) Or (source = MetarDataSource.SourceVATSIM) Or (source = MetarDataSource.LinkIVAO) Or (source = MetarDataSource.LinkVATSIM) Or (source = MetarDataSource.LinkNOAA) Then
 
             AddHandler WC.DownloadProgressChanged, AddressOf File_DownloadProgressChanged
             AddHandler WC.DownloadFileCompleted, AddressOf File_DownloadFileCompleted
 
             Dim DefaultMetarSaved As String = ""
             Select Case source
-                Case 0
+                Case MetarDataSource.SourceIVAO
                     DefaultMetarSaved = sRunningDataFolder & IO.Path.DirectorySeparatorChar & "METARIVAO.dat"
-                Case 2
+                Case MetarDataSource.SourceVATSIM
                     DefaultMetarSaved = sRunningDataFolder & IO.Path.DirectorySeparatorChar & "METARVATSIM.dat"
                 Case Else
                     DefaultMetarSaved = sRunningDataFolder & IO.Path.DirectorySeparatorChar & "METAR.dat"
@@ -113,16 +113,15 @@ Partial Public Class frmAWOS
 
                         End Try
                     End If
-                    Dim dateValue As Date = Date.Now
                     Dim numberGen As System.Random
                     ' A server is picked at random from the list on every pass, seeded from the
                     ' current millisecond.
-                    numberGen = New System.Random(dateValue.Millisecond)
+                    numberGen = New System.Random(Date.Now.Millisecond)
                     RequestIndex = numberGen.Next(0, myArray.Count)
-                    Dim sRequest As String = myArray(RequestIndex) + "?id=" + IIf(RunType = AWOSType.Master, LeftS(Apt.ICAO, 2), Apt.ICAO)
-                    ' Source 4 appends the airport code directly, without "?id=". The Master run
+                    Dim sRequest As String
+                    ' LinkNOAA appends the airport code directly, without "?id=". The Master run
                     ' type sends LeftS(Apt.ICAO, 2) instead of the full code.
-                    If source = 4 Then sRequest = myArray(RequestIndex) + IIf(RunType = AWOSType.Master, LeftS(Apt.ICAO, 2), Apt.ICAO) Else sRequest = myArray(RequestIndex) + "?id=" + IIf(RunType = AWOSType.Master, LeftS(Apt.ICAO, 2), Apt.ICAO)
+                    If source = MetarDataSource.LinkNOAA Then sRequest = myArray(RequestIndex) + IIf(RunType = AWOSType.Master, LeftS(Apt.ICAO, 2), Apt.ICAO) Else sRequest = myArray(RequestIndex) + "?id=" + IIf(RunType = AWOSType.Master, LeftS(Apt.ICAO, 2), Apt.ICAO)
                     Debug.Print(sRequest)
                     Logfile("Downloading: " & sRequest)
                     sDownloadedContent = Nothing
@@ -142,10 +141,10 @@ Partial Public Class frmAWOS
                     If System.IO.File.Exists(DefaultMetarSaved) Then
                         If (FileLen(DefaultMetarSaved) > 0) Then
                             Logfile("Download " & sRequest & "  Bytes:" & CLng(FileLen(DefaultMetarSaved)))
-                            ' The file is overwritten on each successful download. For source 4 it
+                            ' The file is overwritten on each successful download. For LinkNOAA it
                             ' is then reduced to the report text by ParseNOAA.
                             System.IO.File.Copy(DefaultMetarSaved, NetworkWhazzupfile, True)
-                            If source = 4 Then ParseNOAA(NetworkWhazzupfile)
+                            If source = MetarDataSource.LinkNOAA Then ParseNOAA(NetworkWhazzupfile)
                         Else
                             ' A zero-length download is discarded and reported as a METAR failure
                             ' (-998).
@@ -234,7 +233,6 @@ Partial Public Class frmAWOS
     ''' Nothing. Duplicate entries are kept.
     ''' </summary>
     Private Function ParseStatusTxt(filename As String, WhazzupFileType As String) As ArrayList
-        Dim WhazzupContent As String = System.IO.File.ReadAllText(filename)
         Dim aryLines() As String
         Dim _FoundedServers As New ArrayList
         aryLines = System.IO.File.ReadAllLines(filename)
@@ -380,15 +378,9 @@ Partial Public Class frmAWOS
 
     Public Sub WhazzupStringDownloaded(ByVal sender As Object, ByVal e As System.Net.DownloadStringCompletedEventArgs)
 
-        Dim iStatus As Integer
-        If e.Cancelled OrElse e.Error IsNot Nothing Then
-            iStatus = 0
-        Else
-            iStatus = 1
-        End If
         ' On error or cancellation sDownloadedContent is empty, so the waiting loop ends and finds
         ' no server.
-        If iStatus Then sDownloadedContent = e.Result Else sDownloadedContent = ""
+        If e.Cancelled OrElse e.Error IsNot Nothing Then sDownloadedContent = "" Else sDownloadedContent = e.Result
 
     End Sub
 
@@ -485,8 +477,7 @@ Partial Public Class frmAWOS
             AddHandler .DoWork, AddressOf bgwDownloader_DoWork
             AddHandler .ProgressChanged, AddressOf bgwDownloader_ProgressChanged
             AddHandler .RunWorkerCompleted, AddressOf bgwDownloader_RunWorkerCompleted
-            ' DoWork reads this argument as an Integer, so the numeric values of MetarDataSource
-            ' decide which branch runs.
+            ' DoWork reads this argument as the MetarDataSource that picks its branch.
             .RunWorkerAsync(nManagerDataSource)
             m_WorkerList.Add(bgwDownloader)
         End With
