@@ -405,11 +405,11 @@ Public Class DigitalDisplay
             'draw RWY
             lmt = CSng(pos_x * 0.8)
             ' The two runway ends lie at 80% of pos_x on the runway heading and on its reciprocal.
-            angle = CSng(DegreeToRadians(CInt(Runway * 10 - 90)))
+            angle = CSng(DegreeToRadians(Runway * 10 - 90))
             crdirN = CInt(lmt * Math.Cos(angle) + basex)
             crdirE = CInt(lmt * Math.Sin(angle) + basey)
 
-            angle = CSng(DegreeToRadians(CInt(Runway * 10 + 180 - 90)))
+            angle = CSng(DegreeToRadians(Runway * 10 + 180 - 90))
             crdirS = CInt(lmt * Math.Cos(angle) + basex)
             crdirW = CInt(lmt * Math.Sin(angle) + basey)
 
@@ -420,11 +420,11 @@ Public Class DigitalDisplay
             ' Labels are turned a further 8° plus one degree per Tag character off the runway
             ' axis. Tag must hold a non-empty designator whenever a runway is shown, because it is
             ' read with ToString and its last character is taken.
-            angle = CSng(DegreeToRadians(CInt(Runway * 10 + 8 + Tag.ToString.Length - 90)))
+            angle = CSng(DegreeToRadians(Runway * 10 + 8 + Tag.ToString.Length - 90))
             crdirN = CInt(lmt * Math.Cos(angle) + basex)
             crdirE = CInt(lmt * Math.Sin(angle) + basey)
 
-            angle = CSng(DegreeToRadians(CInt(Runway * 10 + 180 + 8 + Tag.ToString.Length - 90)))
+            angle = CSng(DegreeToRadians(Runway * 10 + 180 + 8 + Tag.ToString.Length - 90))
             crdirS = CInt(lmt * Math.Cos(angle) + basex)
             crdirW = CInt(lmt * Math.Sin(angle) + basey)
             tsize = CInt(ClientSize.Width * 0.045)
@@ -436,7 +436,7 @@ Public Class DigitalDisplay
             ' it reads along the runway from that end.
             rwytxtpath.AddString(Tag, New FontFamily(fLabelFontName), FontStyle.Bold, tsize, New Point(crdirS, crdirW), StringFormat.GenericDefault)
             rwytxtmatrix = New Drawing2D.Matrix()
-            rwyheading = CInt(Runway * 10)
+            rwyheading = Runway * 10
 
             rwytxtmatrix.RotateAt(rwyheading, New PointF(crdirS, crdirW))
             rwytxtpath.Transform(rwytxtmatrix)
@@ -484,8 +484,8 @@ Public Class DigitalDisplay
             'show arrow
             ' Head and cross wind need a runway; without one both stay 0 and their boxes hidden.
             If Runway >= 0 And Runway <= 36 Then
-                sHeadTailWind = GetHeadTailWind(Speed, Direction, CInt(Val(Runway) * 10))
-                sCrossWing = GetCrossWind(Speed, Direction, CInt(Val(Runway) * 10))
+                sHeadTailWind = GetHeadTailWind(Speed, Direction, Runway * 10)
+                sCrossWing = GetCrossWind(Speed, Direction, Runway * 10)
             End If
             lmt = pos_x
             ' The arrowhead grows by 4% of the radius per 10 units of speed, clamped to 4%..8%.
@@ -626,8 +626,8 @@ Public Class DigitalDisplay
         g.DrawString(StrDup(strtxt.Length, "8"), lblfont, New SolidBrush(GetLighterColor(m_InactiveColor, 5)), New PointF(basex, basey), txtformat)
         g.DrawString(strtxt, lblfont, New SolidBrush(lineColor), New PointF(basex, basey), txtformat)
 
-        msize = CInt(tsize \ 4)
-        If Len(SpeedMeasure) > 2 Then msize = CInt(tsize \ 4)
+        msize = tsize \ 4
+        If Len(SpeedMeasure) > 2 Then msize = tsize \ 4
         msize = CInt(IIf(msize = 0, 1, msize))
         g.DrawString(SpeedMeasure, New Font(fLabelFontName, msize, FontStyle.Regular), New SolidBrush(m_ScaleColor), New PointF(CSng(basex + sSize.Width * 0.92), basey + sSize.Height \ 2), txtformat)
 

@@ -115,9 +115,6 @@ Partial Public Class frmAWOS
                                     pnlLayout.SetRowSpan(ctrlTest, 1)
                                 Case 13 To 14
                                     pnlLayout.SetCellPosition(ctrlTest, New TableLayoutPanelCellPosition(c, r + 8))
-                                    Dim nSpanRows As Integer = pnlLayout.GetRowSpan(ctrlTest)
-                                    If nSpanRows > 1 Then
-                                    End If
                             End Select
                         End If
                     Next
@@ -189,7 +186,7 @@ Partial Public Class frmAWOS
         Me.pnlLayout.SetColumnSpan(Me.lblRwy(1), 4)
         Me.pnlLayout.Controls.Add(Me.lblRwy(2), 10, 0)
         Me.pnlLayout.SetColumnSpan(Me.lblRwy(2), 4)
-        Me.pnlLayout.Controls.Add(Me.lblApt, CInt(IIf(Me.ColumnsCount = 1, 0, 5)), CInt(IIf(Me.ColumnsCount = 1, 0, 0)))
+        Me.pnlLayout.Controls.Add(Me.lblApt, CInt(IIf(Me.ColumnsCount = 1, 0, 5)), 0)
         Me.pnlLayout.SetColumnSpan(Me.lblApt, 5)
 
         Me.lblApt.Anchor = CType(((((AnchorStyles.Top Or AnchorStyles.Bottom) _
@@ -559,7 +556,7 @@ Partial Public Class frmAWOS
         Dim myIni As New Org.Mentalis.Files.IniReader("")
         myIni.Filename = ApplicationConfigFilename
 
-        chkBallon = CBool(IIf(myIni.ReadInteger("Settings", "Ballon", 0) = 1, True, False))
+        chkBallon = (myIni.ReadInteger("Settings", "Ballon", 0) = 1)
 
         nDataSource = CType(myIni.ReadInteger("Settings", "Source", MetarDataSource.LinkNOAA), MetarDataSource)
 

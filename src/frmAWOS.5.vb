@@ -266,7 +266,7 @@ nopatmosphere:
                 Try
                     ' Runway 1 elevation is converted from feet to metres. A throw or the -10^32
                     ' result leaves the density label unchanged.
-                    iCloden = Density_Altitude(nRwy1ElevationFeet / 3.2808, Metar.Pressure.QNH, Metar.Temperature, Metar.DewPoint).ToString
+                    iCloden = Density_Altitude(nRwy1ElevationFeet / 3.2808, Metar.Pressure.QNH, Metar.Temperature, Metar.DewPoint)
                 Catch ex As Exception
                     iCloden = -9999
                 End Try

@@ -94,16 +94,16 @@ Public Class frmGeneralSettings
         txtNOAA.Text = m_IniFile.ReadString("NOAA", "Metar", "http://aviationweather.gov/adds/metars/?std_trans=standard&chk_metars=on&station_ids=")
         txtOTHER.Text = m_IniFile.ReadString("OTHER", "Metar", "")
 
-        nrReloadIVAO.Value = m_IniFile.ReadInteger("IVAO", "Reload", "120")
-        nrReloadLinkIVAO.Value = m_IniFile.ReadInteger("LinkIVAO", "Reload", "120")
-        nrReloadVATSIM.Value = m_IniFile.ReadInteger("VATSIM", "Reload", "120")
-        nrReloadLinkVATSIM.Value = m_IniFile.ReadInteger("LinkVATSIM", "Reload", "120")
-        nrReloadNOAA.Value = m_IniFile.ReadInteger("NOAA", "Reload", "120")
-        nrReloadOTHER.Value = m_IniFile.ReadInteger("OTHER", "Reload", "20")
+        nrReloadIVAO.Value = m_IniFile.ReadInteger("IVAO", "Reload", 120)
+        nrReloadLinkIVAO.Value = m_IniFile.ReadInteger("LinkIVAO", "Reload", 120)
+        nrReloadVATSIM.Value = m_IniFile.ReadInteger("VATSIM", "Reload", 120)
+        nrReloadLinkVATSIM.Value = m_IniFile.ReadInteger("LinkVATSIM", "Reload", 120)
+        nrReloadNOAA.Value = m_IniFile.ReadInteger("NOAA", "Reload", 120)
+        nrReloadOTHER.Value = m_IniFile.ReadInteger("OTHER", "Reload", 20)
         ' Reload values outside a spinner's Minimum..Maximum make the Value setter throw, and On
         ' Error Resume Next then skips that line. The control keeps its designer value: a VATSIM
         ' Reload of 30 (minimum 120) leaves 120 showing.
-        chkBallon.Checked = IIf(m_IniFile.ReadInteger("Settings", "Ballon", 1) = 1, True, False)
+        chkBallon.Checked = (m_IniFile.ReadInteger("Settings", "Ballon", 1) = 1)
 
         On Error Resume Next
         ' An index outside the item list throws and is skipped, so SelectedIndex stays -1 and the
@@ -170,7 +170,7 @@ Public Class frmGeneralSettings
                     If FileExists(sLayoutTemplateFolder & System.IO.Path.DirectorySeparatorChar & txtIVAO.Text & ".ini") Then lblNetworkError.Text &= " " & UCase(txtIVAO.Text) & " already exists"
                 End If
 
-                lblNetworkError.Visible = IIf(lblNetworkError.Text = "", False, True)
+                lblNetworkError.Visible = (lblNetworkError.Text <> "")
         End Select
         ' The step advances whether or not validation left an error in lblNetworkError.
         nStep += 1
@@ -505,7 +505,7 @@ Public Class frmGeneralSettings
         pnlCustom.Location = Me.Location
         pnlCustom.Size = Me.Size
         pnlCustom.ShowInTaskbar = False
-        Dim result As DialogResult = pnlCustom.ShowDialog()
+        pnlCustom.ShowDialog()
         pnlCustom.Dispose()
         pnlCustom = Nothing
     End Sub
@@ -546,8 +546,7 @@ Public Class frmGeneralSettings
 
                 If connectionOK Then
                     ' The import result is ignored; nothing here reacts to a failed import.
-                    If ImportAirports(.FileName) Then
-                    End If
+                    ImportAirports(.FileName)
                 End If
             End If
 
