@@ -245,8 +245,8 @@ Public Class DigitalDisplay
         Dim txtformat As StringFormat
         Dim fontbrush As Brush
         Dim sSize As SizeF
-        Dim sHeadTailWind As Integer
-        Dim sCrossWing As Integer
+        Dim nHeadTailWind As Integer
+        Dim nCrossWind As Integer
         Dim lmt As Single
         Dim did As Integer
         Dim txt_x As Single
@@ -484,8 +484,8 @@ Public Class DigitalDisplay
             'show arrow
             ' Head and cross wind need a runway; without one both stay 0 and their boxes hidden.
             If Runway >= 0 And Runway <= 36 Then
-                sHeadTailWind = GetHeadTailWind(Speed, Direction, Runway * 10)
-                sCrossWing = GetCrossWind(Speed, Direction, Runway * 10)
+                nHeadTailWind = GetHeadTailWind(Speed, Direction, Runway * 10)
+                nCrossWind = GetCrossWind(Speed, Direction, Runway * 10)
             End If
             lmt = pos_x
             ' The arrowhead grows by 4% of the radius per 10 units of speed, clamped to 4%..8%.
@@ -658,14 +658,14 @@ Public Class DigitalDisplay
             If tsize = 0 Then tsize = 1
             lblfont = New Font(fDigitFontName, tsize, FontStyle.Regular)
             'Head/Tail Wind
-            If sHeadTailWind <> 0 Or sCrossWing <> 0 Then
-                If sHeadTailWind = 0 Then
+            If nHeadTailWind <> 0 Or nCrossWind <> 0 Then
+                If nHeadTailWind = 0 Then
                     strtxt = "..."
                 Else
-                    If sHeadTailWind > 0 Then
-                        strtxt = "H " & Format(Math.Abs(sHeadTailWind), "00")
+                    If nHeadTailWind > 0 Then
+                        strtxt = "H " & Format(Math.Abs(nHeadTailWind), "00")
                     Else
-                        strtxt = "T " & Format(Math.Abs(sHeadTailWind), "00")
+                        strtxt = "T " & Format(Math.Abs(nHeadTailWind), "00")
                     End If
                 End If
                 sSize = New SizeF
@@ -686,12 +686,12 @@ Public Class DigitalDisplay
                 g.DrawString(strtxt, lblfont, New SolidBrush(m_ActiveColor), New PointF(basex, basey), txtformat)
 
                 'Cross Wind
-                If sCrossWing = 0 Then
+                If nCrossWind = 0 Then
                     strtxt = "..."
                 Else
                     ' The angle is folded to 0..180°, so crosswind is never negative and does not
                     ' say which side the wind is on.
-                    strtxt = "C " & Format(Math.Abs(sCrossWing), "00")
+                    strtxt = "C " & Format(Math.Abs(nCrossWind), "00")
                 End If
 
                 sSize = New SizeF

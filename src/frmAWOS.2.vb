@@ -21,7 +21,7 @@ Partial Public Class frmAWOS
     ''' too. Only presses on the form itself start a drag, since child controls receive their own
     ''' mouse events.
     ''' </summary>
-    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub frmAWOS_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         drag = True
         mousex = System.Windows.Forms.Cursor.Position.X - Me.Left
         mousey = System.Windows.Forms.Cursor.Position.Y - Me.Top
@@ -31,7 +31,7 @@ Partial Public Class frmAWOS
     ''' with the cursor at 500,300 and the window at 400,250, the offset is 100,50. Moving the
     ''' cursor to 520,310 puts the window at 420,260.
     ''' </summary>
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub frmAWOS_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         If drag Then
             ' Both coordinates use the cursor position read at this moment, so a move that happens
             ' between the two reads shifts one axis only slightly.
@@ -42,7 +42,7 @@ Partial Public Class frmAWOS
     ''' <summary>
     ''' Clearing the flag stops later mouse moves without a pressed button from moving the window.
     ''' </summary>
-    Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub frmAWOS_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         drag = False
     End Sub
 
@@ -54,7 +54,7 @@ Partial Public Class frmAWOS
     ''' <summary>
     ''' Settings are loaded before SetupAWOS runs.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAWOS_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadSettings(False)
         SetupAWOS()
     End Sub

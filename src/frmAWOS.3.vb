@@ -241,9 +241,9 @@ Partial Public Class frmAWOS
         AddHandler lblApt.MinusClick, AddressOf TimerStartStop
 
 
-        AddHandler lblApt.MouseDown, AddressOf Form1_MouseDown
-        AddHandler lblApt.MouseMove, AddressOf Form1_MouseMove
-        AddHandler lblApt.MouseUp, AddressOf Form1_MouseUp
+        AddHandler lblApt.MouseDown, AddressOf frmAWOS_MouseDown
+        AddHandler lblApt.MouseMove, AddressOf frmAWOS_MouseMove
+        AddHandler lblApt.MouseUp, AddressOf frmAWOS_MouseUp
         AddHandler lblApt.DoubleClick, AddressOf LblEti_DoubleClick
 
         ' Tooltip for Grid
@@ -370,7 +370,7 @@ Partial Public Class frmAWOS
         myTimer.Start()
     End Sub
 
-    Private Sub lblEtiVisibility_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblEtiVisibility.DoubleClick
+    Private Sub lblEtiVisibility_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblEtiVisibility.DoubleClick
         NoBorderForm()
     End Sub
 

@@ -15,21 +15,21 @@ Partial Public Class frmAWOS
         End If
         sLastMetar = sMetar
 
-        Dim sMetarTestoRWY$, sMetarRWY$, sMetarDirVel$, sMetarVel$, sMetarGust$
+        Dim sMetarTestoRWY$, sMetarRWY$, sMetarDirVel$, sMetarVel$, sMetarSpeed$
         Dim s As String = sMetar
 
-        sMetarTestoRWY = "" : sMetarVel = "" : sMetarDirVel = "" : sMetarGust = "" : sMetarRWY = ""
+        sMetarTestoRWY = "" : sMetarVel = "" : sMetarDirVel = "" : sMetarSpeed = "" : sMetarRWY = ""
         Dim bMDIsMissing As Boolean = False
         Dim bIsFictions As Boolean = False
         Dim bHasTCU As Boolean = False
-        Dim bLowVis As Boolean = False
-        Dim bHasVisibility As Boolean = False
+        Dim bHasCB As Boolean = False
+        Dim bNoWind As Boolean = False
         Dim bNoPressure As Boolean = False
         'Cloud base VV/CLD CAVOK ////
-        If s.IndexOf("//////CB") > 0 Then bLowVis = True : s = s.Replace("//////CB", "")
+        If s.IndexOf("//////CB") > 0 Then bHasCB = True : s = s.Replace("//////CB", "")
         If s.IndexOf("//////TCU") > 0 Then bHasTCU = True : s = s.Replace("//////TCU", "")
         ' Slashed wind becomes calm "00000KT" so the report still decodes.
-        If s.IndexOf("/////KT") > 0 Then bHasVisibility = True : s = s.Replace("/////KT", "00000KT")
+        If s.IndexOf("/////KT") > 0 Then bNoWind = True : s = s.Replace("/////KT", "00000KT")
         ' Q1999 only lets the decoder accept the group. bNoPressure skips the pressure, QFE and
         ' transition section, so that value is never shown.
         If s.IndexOf("Q////") > 0 Then bNoPressure = True : s = s.Replace("Q////", "Q1999")
@@ -126,8 +126,8 @@ Partial Public Class frmAWOS
                 ' A slashed runway wind leaves bWindDecoded False, so the main wind group is used
                 ' instead.
                 If LeftS(sMetarVel, 5) <> "/////" Then
-                    sMetarGust = sMetarVel.Substring(3, 2) : sMetarDirVel = LeftS(sMetarVel, 3)
-                    dd(i).Direction = sMetarDirVel : dd(i).Speed = sMetarGust
+                    sMetarSpeed = sMetarVel.Substring(3, 2) : sMetarDirVel = LeftS(sMetarVel, 3)
+                    dd(i).Direction = sMetarDirVel : dd(i).Speed = sMetarSpeed
                     bWindDecoded = True 'FIXRVR
                 End If
             End If
@@ -262,17 +262,17 @@ nopatmosphere:
 
             If Not bIsFictions Then
                 lblDewpointC.Text = Format(Metar.DewPoint, "+0;-0;0") & " " : lblDewPointF.Text = Format(CInt(GetFahrenheitForCelsius(Metar.DewPoint)), "+0;-0;0") & " "
-                Dim iCloden As Double
+                Dim dDensityAltitude As Double
                 Try
                     ' Runway 1 elevation is converted from feet to metres. A throw or the -10^32
                     ' result leaves the density label unchanged.
-                    iCloden = Density_Altitude(nRwy1ElevationFeet / 3.2808, Metar.Pressure.QNH, Metar.Temperature, Metar.DewPoint)
+                    dDensityAltitude = Density_Altitude(nRwy1ElevationFeet / 3.2808, Metar.Pressure.QNH, Metar.Temperature, Metar.DewPoint)
                 Catch ex As Exception
-                    iCloden = -9999
+                    dDensityAltitude = -9999
                 End Try
-                If iCloden <> -9999 And iCloden <> -10 ^ 32 Then
+                If dDensityAltitude <> -9999 And dDensityAltitude <> -10 ^ 32 Then
                     ' Metres go back to feet, rounded to 100 ft. Example: 1524 m gives 5000.
-                    lblDensity.Text = Format(CInt((iCloden * 3.2808) / 100) * 100, "0")
+                    lblDensity.Text = Format(CInt((dDensityAltitude * 3.2808) / 100) * 100, "0")
                     lblEtiDensity.BackColor = c_BrightBack
                 End If
                 lblEtiDewpoint.BackColor = c_BrightBack

@@ -8,8 +8,8 @@ Public Class frmChgTATL
 
 #Region " Class level declarations "
 
-    Dim U As Integer  ' Class MousePress variables
-    Dim N As Integer
+    Dim mousex As Integer  ' Class MousePress variables
+    Dim mousey As Integer
 
 #End Region
 
@@ -27,8 +27,8 @@ Public Class frmChgTATL
 
             ' Subtracting the press offset moves the form without it jumping to the pointer.
             Point = Control.MousePosition
-            Point.X -= U
-            Point.Y -= N
+            Point.X -= mousex
+            Point.Y -= mousey
             Me.Location = Point
 
         End If
@@ -38,8 +38,8 @@ Public Class frmChgTATL
     Private Sub Sub_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
 
         ' Offset of the pointer from the form's corner at the press, kept during the drag.
-        U = Control.MousePosition.X - Me.Location.X
-        N = Control.MousePosition.Y - Me.Location.Y
+        mousex = Control.MousePosition.X - Me.Location.X
+        mousey = Control.MousePosition.Y - Me.Location.Y
 
     End Sub
 

@@ -3,7 +3,7 @@ Imports VirtualAWOS.Org.Mentalis.Files
 Public Class frmGeneralSettings
     Dim Point As Point = New Point
     Dim nStep As Integer = 0
-    Dim U, N As Integer
+    Dim mousex, mousey As Integer
     Dim thisFont As System.Drawing.Font
     Dim iList As ImageList
 
@@ -14,8 +14,8 @@ Public Class frmGeneralSettings
     Sub Sub_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Point = System.Windows.Forms.Control.MousePosition()
-            Point.X -= U
-            Point.Y -= N
+            Point.X -= mousex
+            Point.Y -= mousey
             Me.Location = Point
         End If
         Return
@@ -24,8 +24,8 @@ Public Class frmGeneralSettings
     Sub Sub_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         ' Stores the cursor's offset from the form's corner, so dragging keeps the grab point
         ' under the cursor instead of snapping the corner to it.
-        U = System.Windows.Forms.Control.MousePosition.X - Me.Location.X
-        N = System.Windows.Forms.Control.MousePosition.Y - Me.Location.Y
+        mousex = System.Windows.Forms.Control.MousePosition.X - Me.Location.X
+        mousey = System.Windows.Forms.Control.MousePosition.Y - Me.Location.Y
         Return
     End Sub
 
@@ -181,8 +181,8 @@ Public Class frmGeneralSettings
     ''' after closing.
     ''' </summary>
     Private Sub CloseForm()
-        Dim pnlStart As New frmStart
-        pnlStart.Show()
+        Dim startForm As New frmStart
+        startForm.Show()
         Me.Dispose()
     End Sub
 
@@ -385,7 +385,7 @@ Public Class frmGeneralSettings
         myPath.Dispose()
     End Sub
 
-    Private Sub frmLayoutTemplate_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmGeneralSettings_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         If Me.WindowState <> FormWindowState.Minimized Then
             Dim border As New Rectangle(0, 0, Me.ClientSize.Width - 1, Me.ClientSize.Height - 1)
             Dim G As Graphics
@@ -500,14 +500,14 @@ Public Class frmGeneralSettings
     End Sub
 
     Private Sub btnCustom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCustom.Click
-        Dim pnlCustom As New frmCustomColor
+        Dim customForm As New frmCustomColor
         ' The custom-colour dialog opens modally over this form at the same position and size.
-        pnlCustom.Location = Me.Location
-        pnlCustom.Size = Me.Size
-        pnlCustom.ShowInTaskbar = False
-        pnlCustom.ShowDialog()
-        pnlCustom.Dispose()
-        pnlCustom = Nothing
+        customForm.Location = Me.Location
+        customForm.Size = Me.Size
+        customForm.ShowInTaskbar = False
+        customForm.ShowDialog()
+        customForm.Dispose()
+        customForm = Nothing
     End Sub
 
     Private Sub btnImportAirports_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnImportAirports.Click
