@@ -1,5 +1,5 @@
 ''' <summary>
-''' The decoded display (job 6): reports go through frmAWOS.ApplyMetar on an EHAM display, whose
+''' The decoded display: reports go through frmAWOS.ApplyMetar on an EHAM display, whose
 ''' runway slots are 18R (left) and 27 (right), elevation -11 ft.
 ''' </summary>
 Public Class DisplayTests

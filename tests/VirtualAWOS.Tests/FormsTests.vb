@@ -1,5 +1,6 @@
 ''' <summary>
-''' Jobs 7 and 10 to 15 driven through the forms' own handlers, and the TA/TL lookup rules.
+''' Paste METAR, the TA/TL editor, the message list, window modes, settings, custom colours and
+''' airport import driven through the forms' own handlers, and the TA/TL lookup rules.
 ''' </summary>
 Public Class FormsTests
 
@@ -105,7 +106,7 @@ Public Class FormsTests
         End Try
     End Sub
 
-    ' Issue 6 point 4: these entries must carry the codes GetTL has a rule for.
+    ' These entries must carry the codes GetTL has a rule for.
     <Fact>
     Public Sub TaTlEditorCountryEntriesGiveGetTLALevel()
         NewDataFolder()
