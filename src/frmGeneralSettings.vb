@@ -107,9 +107,9 @@ Public Class frmGeneralSettings
 
         On Error Resume Next
         ' An index outside the item list throws and is skipped, so SelectedIndex stays -1 and the
-        ' next line falls back to 4, the "NOAA" entry.
-        cboSource.SelectedIndex = m_IniFile.ReadInteger("Settings", "Source", 4)
-        cboSource.SelectedIndex = IIf(cboSource.SelectedIndex = -1, 4, cboSource.SelectedIndex)
+        ' next line falls back to the "NOAA" entry.
+        cboSource.SelectedIndex = m_IniFile.ReadInteger("Settings", "Source", MetarDataSource.LinkNOAA)
+        cboSource.SelectedIndex = IIf(cboSource.SelectedIndex = -1, MetarDataSource.LinkNOAA, cboSource.SelectedIndex)
 
 
         cboTheme.SelectedIndex = m_IniFile.ReadInteger("Settings", "Theme", 0)
